@@ -1,0 +1,53 @@
+Partial Class Form1
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents SaveFileDialog1 As System.Windows.Forms.SaveFileDialog
+    Friend WithEvents btn_ApriArchivio As System.Windows.Forms.Button
+    Friend WithEvents Button5 As System.Windows.Forms.Button
+    Friend WithEvents OpenFileDialog1 As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents ImageList1 As System.Windows.Forms.ImageList
+    Friend WithEvents txt_q As System.Windows.Forms.TextBox
+    Friend WithEvents Label67 As System.Windows.Forms.Label
+    Friend WithEvents cmb_catTopo As System.Windows.Forms.ComboBox
+    Friend WithEvents Label66 As System.Windows.Forms.Label
+    Friend WithEvents cmb_suolo As System.Windows.Forms.ComboBox
+    Friend WithEvents Label65 As System.Windows.Forms.Label
+    Friend WithEvents btn_stampaXLS As System.Windows.Forms.Button
+    Friend WithEvents lbl_d4 As System.Windows.Forms.Label
+    Friend WithEvents Label57 As System.Windows.Forms.Label
+    Friend WithEvents lbl_d3 As System.Windows.Forms.Label
+    Friend WithEvents Label58 As System.Windows.Forms.Label
+    Friend WithEvents lbl_d2 As System.Windows.Forms.Label
+    Friend WithEvents Label59 As System.Windows.Forms.Label
+    Friend WithEvents lbl_d1 As System.Windows.Forms.Label
+    Friend WithEvents Label60 As System.Windows.Forms.Label
+    Friend WithEvents lbl_p4 As System.Windows.Forms.Label
+    Friend WithEvents lbl_p3 As System.Windows.Forms.Label
+    Friend WithEvents lbl_p2 As System.Windows.Forms.Label
+    Friend WithEvents lbl_p1 As System.Windows.Forms.Label
+    Friend WithEvents Label75 As System.Windows.Forms.Label
+    Friend WithEvents Label76 As System.Windows.Forms.Label
+    Friend WithEvents lbl_descrizioneTipo As System.Windows.Forms.Label
+    Friend WithEvents Label79 As System.Windows.Forms.Label
+    Friend WithEvents Label78 As System.Windows.Forms.Label
+    Friend WithEvents cmb_classe As System.Windows.Forms.ComboBox
+    Friend WithEvents lbl_descrizioneClasse As System.Windows.Forms.Label
+    Friend WithEvents lbl_VN As System.Windows.Forms.Label
+    Friend WithEvents Label74 As System.Windows.Forms.Label
+    Friend WithEvents Label63 As System.Windows.Forms.Label
+    Friend WithEvents lbl_CU As System.Windows.Forms.Label
+    Friend WithEvents Label62 As System.Windows.Forms.Label
+    Friend WithEvents lbl_VR As System.Windows.Forms.Label
+    Friend WithEvents cmb_comune As System.Windows.Forms.ComboBox
+    Friend WithEvents lsv_parametriSisma As System.Windows.Forms.ListView
+    Friend WithEvents Label77 As System.Windows.Forms.Label
+    Friend WithEvents cmb_tipoCostruzione As System.Windows.Forms.ComboBox
+    Friend WithEvents lsv_parametriSisma1 As System.Windows.Forms.ListView
+    Friend WithEvents Label84 As System.Windows.Forms.Label
+    Friend WithEvents Label83 As System.Windows.Forms.Label
+    Friend WithEvents Label82 As System.Windows.Forms.Label
+    Friend WithEvents Label81 As System.Windows.Forms.Label
+    Friend WithEvents Label85 As System.Windows.Forms.Label
+    Friend WithEvents Label86 As System.Windows.Forms.Label
+    Friend WithEvents Label87 As System.Windows.Forms.Label
+End Class

@@ -1,0 +1,50 @@
+Partial Class Form1
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents lbl_qsk As System.Windows.Forms.Label
+    Friend WithEvents Label117 As System.Windows.Forms.Label
+    Friend WithEvents Label118 As System.Windows.Forms.Label
+    Friend WithEvents ImageList3 As System.Windows.Forms.ImageList
+    Friend WithEvents Button4 As System.Windows.Forms.Button
+    Friend WithEvents chb_InsCoordinate As System.Windows.Forms.CheckBox
+    Friend WithEvents GroupBox10 As System.Windows.Forms.GroupBox
+    Friend WithEvents txt_latitudine As System.Windows.Forms.TextBox
+    Friend WithEvents txt_longitudine As System.Windows.Forms.TextBox
+    Friend WithEvents lbl_Latitudine As System.Windows.Forms.Label
+    Friend WithEvents lbl_Longitudine As System.Windows.Forms.Label
+    Friend WithEvents btn_sismaCoord As System.Windows.Forms.Button
+    Friend WithEvents txt_comune As System.Windows.Forms.TextBox
+    Friend WithEvents txt_altitudine As System.Windows.Forms.TextBox
+    Friend WithEvents Chk_altitudine As System.Windows.Forms.CheckBox
+    Friend WithEvents ImageList4 As System.Windows.Forms.ImageList
+    Friend WithEvents Timer1 As System.Windows.Forms.Timer
+    Friend WithEvents iml_comandi As System.Windows.Forms.ImageList
+    Friend WithEvents txt_Hedi As System.Windows.Forms.TextBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents Label26 As System.Windows.Forms.Label
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents Panel8 As System.Windows.Forms.Panel
+    Friend WithEvents RDB_PR5 As System.Windows.Forms.RadioButton
+    Friend WithEvents rdb_PR10 As System.Windows.Forms.RadioButton
+    Friend WithEvents rdb_PR50 As System.Windows.Forms.RadioButton
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents Label127 As System.Windows.Forms.Label
+    Friend WithEvents Label101 As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents lst_comuni As System.Windows.Forms.ListBox
+    Friend WithEvents Panel3 As System.Windows.Forms.Panel
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents txt_spostamento As System.Windows.Forms.TextBox
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents lbl_zonaNeve As System.Windows.Forms.Label
+    Friend WithEvents Panel4 As System.Windows.Forms.Panel
+    Friend WithEvents Button1 As System.Windows.Forms.Button
+    Friend WithEvents Button2 As System.Windows.Forms.Button
+    Friend WithEvents Button6 As System.Windows.Forms.Button
+    Friend WithEvents Button3 As System.Windows.Forms.Button
+    Friend WithEvents valutaH As System.Windows.Forms.Button
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+End Class

@@ -495,4 +495,81 @@ Partial Public Class Form1
         sisma.Hedi = Azioni.Hedi
         sisma.azioniCoeff()
     End Sub
+
+    Private Sub txt_spostamento_TextChanged(sender As Object, e As EventArgs) Handles txt_spostamento.TextChanged
+        Azioni.spost = TxtToSng(txt_spostamento.Text)
+        sisma.spost = Azioni.spost
+    End Sub
+
+    Private Sub txt_comune_TextChanged(sender As Object, e As EventArgs) Handles txt_comune.TextChanged
+        If inibisceSisma = False Then
+            sisma.Azioni_ComuniTXT(-1, True)
+        End If
+    End Sub
+
+    Private Sub rdb_PR50_CheckedChanged(sender As Object, e As EventArgs) Handles rdb_PR50.CheckedChanged, rdb_PR10.CheckedChanged, RDB_PR5.CheckedChanged
+        ' rdb_PR50 viene selezionato in InitializeComponent, prima che sisma esista
+        If inibisceSisma = False And sisma IsNot Nothing Then
+            sisma.azioniCoeff()
+        End If
+    End Sub
+
+    Private Sub valutaH_Click(sender As Object, e As EventArgs) Handles valutaH.Click, Button2.Click
+        sisma.calcola_neve()   'aggiorna neve
+        sisma.azioni_rugosità()  'Aggiorna vento
+    End Sub
+
+    Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button3.Click
+        With sisma
+            IO.File.AppendAllText(nomeFileArchivi, Now.ToString("dd/MM/yyyy HH:mm") & ";" & .Comune.località & ";neve;" & .Comune.zonaNeve & ";" &
+                                  Format(.Neve.qsk, "0") & ";" & Format(.Neve.mu, "0.00") & ";" & Format(.Neve.Qneve, "0") & vbCrLf)
+        End With
+    End Sub
+
+    Private Sub Button6_Click(sender As Object, e As EventArgs) Handles Button6.Click
+        Dim riga As String = Now.ToString("dd/MM/yyyy HH:mm") & ";" & sisma.Comune.località & ";terremoto"
+        With sisma.QuadReticolo.punto
+            riga &= ";" & Format(.ag_SLO, "0.000") & ";" & Format(.ag_SLD, "0.000") & ";" & Format(.ag_SLV, "0.000") & ";" & Format(.ag_SLC, "0.000") &
+                    ";" & Format(.Fo_SLV, "0.000") & ";" & Format(.Tcò_SLV, "0.000") & ";" & Format(.Se_SLV, "0.000")
+        End With
+        IO.File.AppendAllText(nomeFileArchivi, riga & vbCrLf)
+    End Sub
+
+    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
+        Button3_Click(sender, e)
+        Button6_Click(sender, e)
+    End Sub
+
+    Private Sub btn_aggiorna_Click(sender As Object, e As EventArgs) Handles btn_aggiorna.Click
+        AU_test.InstallNow()
+    End Sub
+
+    Private Sub btn_stampaXLS_Click(sender As Object, e As EventArgs) Handles btn_stampaXLS.Click
+        Dim finestra As New Attesa
+        finestra.Show()
+        Dim xlApp As Object = CreateObject("Excel.Application")
+        Dim wb As Microsoft.Office.Interop.Excel.Workbook = xlApp.Workbooks.Add
+        Dim sheet As Microsoft.Office.Interop.Excel.Worksheet = wb.Worksheets(1)
+        Dim stuex As New Scrivi_in_Excel.strutturaExcel
+        With stuex
+            .colIndexParagrafo = 37
+            .colIndexSottoparagrafo = 35
+            .colIndexEvidenziaTitolo = 36
+            .colIndexEvidenzia = 34
+            .rigaMax = 1
+        End With
+        With finestra.prb_stampa
+            .Maximum = 4
+            stuex = scriveGenerali(wb, sheet, stuex)
+            .Value = 1
+            stuex = ScriveParametriSisma(wb, sheet, stuex)
+            .Value = 2
+            stuex = disegnaVentoneve(wb, sheet, stuex)
+            .Value = 3
+            stuex = ScriveParametriNeveVento(wb, sheet, stuex)
+            .Value = 4
+        End With
+        finestra.Close()
+        xlApp.Visible = True
+    End Sub
 End Class

@@ -126,7 +126,7 @@ Module Utilità
     End Sub
     Public Sub BordaExcel(ByVal sheet As Microsoft.Office.Interop.Excel.Worksheet,
                               ByVal riga_i As Short, ByVal riga_f As Short, ByVal colini As String, ByVal colfin As String,
-                              ByVal colore As Short, Optional ByVal tipo As Excel.XlLineStyle = Excel.XlLineStyle.xlContinuous)
+                              Optional ByVal colore As Short = 0, Optional ByVal tipo As Excel.XlLineStyle = Excel.XlLineStyle.xlContinuous)
         Dim rangecella As Microsoft.Office.Interop.Excel.Range = Nothing
 
         With rangecella

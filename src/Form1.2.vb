@@ -259,6 +259,7 @@ Partial Public Class Form1
             End With
 
         Catch
+            inibisceSisma = False
             MessageBox.Show(SetSito.LS(33))
             Exit Sub
         End Try

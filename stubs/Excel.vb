@@ -176,11 +176,11 @@ Namespace Microsoft.Office.Interop.Excel
         Friend Sub New(foglio As Worksheet)
             _foglio = foglio
         End Sub
-        ''' <summary>Come Excel, fallisce se il file non c'è. "\" vale come separatore, come su Windows.</summary>
+        ''' <summary>Come Excel, fallisce se il file non c'è.</summary>
         Public Function AddPicture(fileName As String, linkToFile As Microsoft.Office.Core.MsoTriState,
                                    saveWithDocument As Microsoft.Office.Core.MsoTriState,
                                    left As Single, top As Single, width As Single, height As Single) As Shape
-            If Not File.Exists(fileName) AndAlso Not File.Exists(fileName.Replace("\"c, Path.DirectorySeparatorChar)) Then
+            If Not File.Exists(fileName) Then
                 Throw New FileNotFoundException("Immagine non trovata: " & fileName, fileName)
             End If
             Dim s As New Shape With {.FileName = fileName, .Left = left, .Top = top, .Width = width, .Height = height}

@@ -28,8 +28,8 @@ Namespace PericolositàSisma
         ''' <summary>Per SLO, SLD, SLV e SLC: TR, ag, F0, Tc*, TB, TC, TD, S, ST, Se(T1).</summary>
         Private stati(3, 9) As Single
 
-        Public Shared ReadOnly TrTabella() As Single = {30, 50, 72, 101, 140, 201, 475, 975, 2475}
-        Public Shared ReadOnly PVR() As Single = {0.81, 0.63, 0.1, 0.05}
+        Private Shared ReadOnly TrTabella() As Single = {30, 50, 72, 101, 140, 201, 475, 975, 2475}
+        Private Shared ReadOnly PVR() As Single = {0.81, 0.63, 0.1, 0.05}
         Private Shared ReadOnly nomiStati() As String = {"SLO", "SLD", "SLV", "SLC"}
 
         Private cmb_tipoCostruzione, cmb_classe, cmb_comune, cmb_suolo, cmb_catTopo, cmb_classeRugosità, cmb_EsposNeve As ComboBox
@@ -38,9 +38,8 @@ Namespace PericolositàSisma
         Private lbl_esposizioneNeve, lbl_qsk, lbl_mu, lbl_Qneve, lbl_zonaNeve As Label
         Private lbl_p(3), lbl_d(3) As Label
         Private txt_q, Txt_esposTop, txt_coeffForma, txt_coeffDinamico, txt_angCop, txt_comune As TextBox
-        Private txt_longitudine, txt_latitudine, txt_altitudine, txt_spostamento As TextBox
+        Private txt_longitudine, txt_latitudine, txt_altitudine As TextBox
         Private lsv_parametriSisma, lsv_parametriSisma1 As ListView
-        Private Pbx_rugosità As PictureBox
         Private rdb(5) As RadioButton
         Private rdb_PR50, rdb_PR10, RDB_PR5 As RadioButton
         Private lst_comuni As ListBox
@@ -58,7 +57,7 @@ Namespace PericolositàSisma
             lsv_parametriSisma = controlli(18) : lsv_parametriSisma1 = controlli(19)
             lbl_VN = controlli(20) : lbl_CU = controlli(21) : lbl_VR = controlli(22)
             lbl_regione = controlli(23) : lbl_provincia = controlli(24) : lbl_altitudine = controlli(25)
-            cmb_classeRugosità = controlli(26) : lbl_rugosità = controlli(27) : Pbx_rugosità = controlli(28)
+            cmb_classeRugosità = controlli(26) : lbl_rugosità = controlli(27)
             For i = 0 To 5
                 rdb(i) = controlli(29 + i)
             Next
@@ -70,7 +69,7 @@ Namespace PericolositàSisma
             txt_longitudine = controlli(50) : txt_latitudine = controlli(51)
             Chk_altitudine = controlli(52) : txt_altitudine = controlli(53)
             rdb_PR50 = controlli(54) : rdb_PR10 = controlli(55) : RDB_PR5 = controlli(56)
-            lbl_zonaNeve = controlli(57) : txt_spostamento = controlli(58)
+            lbl_zonaNeve = controlli(57)
 
             Dim righe() As String = IO.File.ReadAllLines(dirSupporto & "\comuni.txt")
             For r = 1 To righe.Length - 1

@@ -9,6 +9,13 @@ Public Class SismaTest
         Next
     End Sub
 
+    ''' <summary>I quattro punti del reticolo, le distanze e TR, ag, F0, Tc* degli stati limite.</summary>
+    Private Shared Sub AssertSito(ByVal f As Form1, ByVal punti() As String, ByVal distanze() As String, ByVal righe(,) As Single)
+        Assert.AreEqual(punti, {f.lbl_p1.Text, f.lbl_p2.Text, f.lbl_p3.Text, f.lbl_p4.Text})
+        Assert.AreEqual(distanze, {f.lbl_d1.Text, f.lbl_d2.Text, f.lbl_d3.Text, f.lbl_d4.Text})
+        AssertRighe(f.lsv_parametriSisma, righe, 0.0015)
+    End Sub
+
     <Test>
     Public Sub TipoEClasseDannoVNCUeVR()
         Dim f As Form1 = NuovaForm()
@@ -30,10 +37,8 @@ Public Class SismaTest
         Assert.AreEqual("Catania", f.cmb_comune.Text)
         Assert.AreEqual({"Sicilia", "Catania", "7", "37.5027", "15.0873"},
                         {f.lbl_regione.Text, f.lbl_provincia.Text, f.lbl_altitudine.Text, f.lbl_Latitudine.Text, f.lbl_Longitudine.Text})
-        Assert.AreEqual({"10410", "10417", "10427", "10432"}, {f.lbl_p1.Text, f.lbl_p2.Text, f.lbl_p3.Text, f.lbl_p4.Text})
-        Assert.AreEqual({"6.20", "5.38", "3.30", "1.16"}, {f.lbl_d1.Text, f.lbl_d2.Text, f.lbl_d3.Text, f.lbl_d4.Text})
-        AssertRighe(f.lsv_parametriSisma, {{45, 0.078, 2.466, 0.237}, {75, 0.101, 2.477, 0.259},
-                                           {712, 0.282, 2.47, 0.32}, {1462, 0.377, 2.458, 0.332}}, 0.0015)
+        AssertSito(f, {"10410", "10417", "10427", "10432"}, {"6.20", "5.38", "3.30", "1.16"},
+                   {{45, 0.078, 2.466, 0.237}, {75, 0.101, 2.477, 0.259}, {712, 0.282, 2.47, 0.32}, {1462, 0.377, 2.458, 0.332}})
     End Sub
 
     <Test>
@@ -65,10 +70,8 @@ Public Class SismaTest
         f.txt_longitudine.Text = "13.37"
         f.txt_latitudine.Text = "42.33"
         Clic(f.btn_sismaCoord)
-        Assert.AreEqual({"10296", "10305", "10313", "10318"}, {f.lbl_p1.Text, f.lbl_p2.Text, f.lbl_p3.Text, f.lbl_p4.Text})
-        Assert.AreEqual({"2.77", "3.32", "3.72", "4.15"}, {f.lbl_d1.Text, f.lbl_d2.Text, f.lbl_d3.Text, f.lbl_d4.Text})
-        AssertRighe(f.lsv_parametriSisma, {{45, 0.086, 2.463, 0.225}, {75, 0.111, 2.485, 0.246},
-                                           {712, 0.309, 2.473, 0.305}, {1462, 0.414, 2.459, 0.318}}, 0.0015)
+        AssertSito(f, {"10296", "10305", "10313", "10318"}, {"2.77", "3.32", "3.72", "4.15"},
+                   {{45, 0.086, 2.463, 0.225}, {75, 0.111, 2.485, 0.246}, {712, 0.309, 2.473, 0.305}, {1462, 0.414, 2.459, 0.318}})
     End Sub
 
     <Test>

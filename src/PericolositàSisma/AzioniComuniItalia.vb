@@ -603,10 +603,8 @@ Namespace PericolositàSisma
                               ByVal altitudine As Single, ByVal altitudineComune As Single)
             cmb_EsposNeve.SelectedIndex = indexEsposizione
             txt_angCop.Text = angolo
-            Neve.angolo = angolo
             txt_altitudine.Text = altitudine
             Chk_altitudine.Checked = chkAltitudine
-            txt_altitudine.Visible = chkAltitudine
             Comune.altitudine = If(chkAltitudine, altitudine, comuni(cmb_comune.SelectedIndex).altitudine)
             calcola_neve()
             azioni_rugosità()

@@ -46,6 +46,19 @@ Module Dichiarazioni
         Public vento As setVento
         Public neve As setNeve
     End Structure
+    ''' <summary>
+    ''' Un archivio .dor contiene solo un datiAzioni: ogni altro tipo nel file è rifiutato.
+    ''' </summary>
+    Public Class SoloDatiAzioni
+        Inherits System.Runtime.Serialization.SerializationBinder
+        Public Overrides Function BindToType(assemblyName As String, typeName As String) As Type
+            Select Case typeName
+                Case GetType(datiAzioni).FullName, GetType(setSisma).FullName, GetType(setVento).FullName, GetType(setNeve).FullName
+                    Return GetType(datiAzioni).Assembly.GetType(typeName)
+            End Select
+            Throw New System.Runtime.Serialization.SerializationException(typeName)
+        End Function
+    End Class
     <Serializable()>
     Public Structure setSisma
         Public IndexTipoCostruzione As Short

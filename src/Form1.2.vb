@@ -177,13 +177,13 @@ Partial Public Class Form1
             .periodoRitorno = sisma.vento.Tr
         End With
 
-        Dim fs As New System.IO.FileStream(nomeFile, System.IO.FileMode.Create)
+        Using fs As New System.IO.FileStream(nomeFile, System.IO.FileMode.Create)
 
-        Dim bf As New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter()
-        bf.Serialize(fs, Azioni)
-        bf.AssemblyFormat = System.Runtime.Serialization.Formatters.FormatterAssemblyStyle.Simple
+            Dim bf As New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter()
+            bf.Serialize(fs, Azioni)
+            bf.AssemblyFormat = System.Runtime.Serialization.Formatters.FormatterAssemblyStyle.Simple
 
-        fs.Close()
+        End Using
 
 
     End Sub
@@ -228,14 +228,15 @@ Partial Public Class Form1
 
         End If
         FaseCaricoFile = True
-        Dim fs As New System.IO.FileStream(nomeFile, System.IO.FileMode.Open)
-
-        Dim bf As New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter()
-        Dim o As Object = bf.Deserialize(fs)
-
-        Azioni = CType(o, datiAzioni)
-        fs.Close()
         Try
+            Using fs As New System.IO.FileStream(nomeFile, System.IO.FileMode.Open)
+
+                Dim bf As New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter()
+                bf.Binder = New SoloDatiAzioni
+                Dim o As Object = bf.Deserialize(fs)
+
+                Azioni = CType(o, datiAzioni)
+            End Using
             txt_Hedi.Text = Azioni.Hedi
             With Azioni.sisma
 
@@ -260,6 +261,7 @@ Partial Public Class Form1
 
         Catch
             inibisceSisma = False
+            FaseCaricoFile = False
             MessageBox.Show(SetSito.LS(33))
             Exit Sub
         End Try
@@ -276,7 +278,8 @@ Partial Public Class Form1
                 sisma.azioni_suolo()
                 txt_comune.Enabled = True
             End If
-        Catch
+        Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
 
 
@@ -302,7 +305,8 @@ Partial Public Class Form1
                 chb_InsCoordinate.Enabled = True
             End If
 
-        Catch
+        Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -314,7 +318,8 @@ Partial Public Class Form1
 
                 cmb_classe.Enabled = True
             End If
-        Catch
+        Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
 
     End Sub
@@ -371,6 +376,7 @@ Partial Public Class Form1
         End Select
         If Me.Disposing Then If components IsNot Nothing Then components.Dispose()
         MyBase.Dispose(Disposing)
+        RemoveHandler Me.FormClosing, AddressOf Form1_FormClosing
         Application.Exit()
         End
 
@@ -445,7 +451,8 @@ Partial Public Class Form1
                 sisma.Azioni_KeyTXT(e.KeyChar)
             End If
 
-        Catch
+        Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -458,7 +465,8 @@ Partial Public Class Form1
                 chb_InsCoordinate.Enabled = True
 
             End If
-        Catch
+        Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 

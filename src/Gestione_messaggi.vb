@@ -37,7 +37,7 @@ Module Gestione_messaggi
             Case ritorni_calcolo.lamdaYmax
         End Select
 
-        Return ""
+        Return DialogResult.None
     End Function
 
     ''' <summary>
@@ -51,19 +51,19 @@ Module Gestione_messaggi
             Case tipi_ritorno.necessario_MaggireDi0 'contollo il campo del form... solo nel caso di FDL
                 ' Text that converts to zero or a negative number counts as missing.
                 If Utilità.TxtToSng(dato) = 0! Or Utilità.TxtToSng(dato) < 0 Then
-                    MessageBox.Show("Il campo '" + str_dato + "' deve essere compilato.\n passo al successivo.", "Dato mancante", MessageBoxButtons.OK)
+                    MessageBox.Show("Il campo '" + str_dato + "' deve essere compilato." & vbCrLf & " passo al successivo.", "Dato mancante", MessageBoxButtons.OK)
                     Return False
                 End If
             Case tipi_ritorno.necessario_MaggioreUgualeA0
                 If Utilità.TxtToSng(dato) < 0 Then
-                    MessageBox.Show("Il campo '" + str_dato + "' non può. \n passo al successivo.", "Dato mancante", MessageBoxButtons.OK)
+                    MessageBox.Show("Il campo '" + str_dato + "' non può. " & vbCrLf & " passo al successivo.", "Dato mancante", MessageBoxButtons.OK)
                     Return False
                 End If
             Case tipi_ritorno.necessario_MaggireDi0ealtroFalse
                 ' With controllo_or at its default True this check always passes; only a
                 ' non-positive value together with False fails.
                 If (Utilità.TxtToSng(dato) = 0! Or Utilità.TxtToSng(dato) < 0) And controllo_or = False Then
-                    MessageBox.Show("Il campo '" + str_dato + "' deve essere compilato.\n passo al successivo.", "Dato mancante", MessageBoxButtons.OK)
+                    MessageBox.Show("Il campo '" + str_dato + "' deve essere compilato." & vbCrLf & " passo al successivo.", "Dato mancante", MessageBoxButtons.OK)
                     Return False
                 End If
             ' Shows the warning but still returns True.

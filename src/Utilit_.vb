@@ -35,12 +35,11 @@ Module Utilità
                 .BackColor = fb.bc1
                 .ForeColor = fb.fc1
                 .Font = FW
+                .UseItemStyleForSubItems = False
             End With
             b1 = a.SubItems.Add(s_v)
             With b1
                 .BackColor = fb.bc2
-                ' Sub-item colours take effect only when the item's UseItemStyleForSubItems is
-                ' False.
                 .ForeColor = fb.fc2
             End With
             b2 = a.SubItems.Add(s_u)

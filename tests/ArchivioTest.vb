@@ -53,7 +53,7 @@ Public Class ArchivioTest
     End Sub
 
     <Test>
-    Public Sub FileConComuneSconosciuto()
+    Public Sub FileNonLeggibili()
         Dim f As Form1 = NuovaForm()
         Dim dati As New datiAzioni
         dati.sisma.TextComune = "Atlantide"
@@ -62,6 +62,12 @@ Public Class ArchivioTest
             Call New Runtime.Serialization.Formatters.Binary.BinaryFormatter().Serialize(fs, dati)
         End Using
         Assert.AreEqual(SetSito.LS(33), ConDialogo(Sub() f.ApriArchivio(file)))
+        Assert.IsFalse(FaseCaricoFile)
+
+        For Each contenuto In {"non è un archivio", ""}
+            IO.File.WriteAllText(file, contenuto) ' un file rimasto aperto non si riscrive
+            Assert.AreEqual(SetSito.LS(33), ConDialogo(Sub() f.ApriArchivio(file)))
+        Next
     End Sub
 
     <Test>

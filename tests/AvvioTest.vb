@@ -26,4 +26,12 @@ Public Class AvvioTest
         Assert.IsFalse(f.btn_aggiorna.Visible)
     End Sub
 
+    <Test>
+    Public Sub RigaColorataERispostaDelDimensionamento()
+        Dim lsv As New ListView
+        scrive_item(lsv, "a", "b", "c", "d", New struttura_colori With {.bc2 = Drawing.Color.Red}, lsv.Font)
+        Assert.IsFalse(lsv.Items(0).UseItemStyleForSubItems)
+        Assert.AreEqual(DialogResult.None, Messaggi_dimensionamento(ritorni_calcolo.lamdaXover))
+    End Sub
+
 End Class

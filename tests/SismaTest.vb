@@ -63,24 +63,26 @@ Public Class SismaTest
         Assert.AreEqual("Liguria", f.lbl_regione.Text)
     End Sub
 
-    <Test>
-    Public Sub CoordinateInserite()
+    ''' <summary>L'Aquila scelta, poi coordinate scritte a mano e confermate.</summary>
+    Private Shared Function ConCoordinate(ByVal longitudine As String, ByVal latitudine As String) As Form1
         Dim f As Form1 = FormConComune("l'", 0)
         f.chb_InsCoordinate.Checked = True
-        f.txt_longitudine.Text = "13.37"
-        f.txt_latitudine.Text = "42.33"
+        f.txt_longitudine.Text = longitudine
+        f.txt_latitudine.Text = latitudine
         Clic(f.btn_sismaCoord)
+        Return f
+    End Function
+
+    <Test>
+    Public Sub CoordinateInserite()
+        Dim f As Form1 = ConCoordinate("13.37", "42.33")
         AssertSito(f, {"10296", "10305", "10313", "10318"}, {"2.77", "3.32", "3.72", "4.15"},
                    {{45, 0.086, 2.463, 0.225}, {75, 0.111, 2.485, 0.246}, {712, 0.309, 2.473, 0.305}, {1462, 0.414, 2.459, 0.318}})
     End Sub
 
     <Test>
     Public Sub CoordinateFuoriDalReticoloNonMostranoNulla()
-        Dim f As Form1 = FormConComune("l'", 0)
-        f.chb_InsCoordinate.Checked = True
-        f.txt_longitudine.Text = "5"
-        f.txt_latitudine.Text = "50"
-        Clic(f.btn_sismaCoord)
+        Dim f As Form1 = ConCoordinate("5", "50")
         Assert.AreEqual("", f.lbl_p1.Text & f.lbl_d4.Text)
         Assert.AreEqual(0, f.lsv_parametriSisma.Items.Count + f.lsv_parametriSisma1.Items.Count)
     End Sub

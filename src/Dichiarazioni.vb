@@ -1,5 +1,9 @@
 Imports Localizzazione
-Module Dichiarazioni
+Public Module Dichiarazioni
+#Region "costanti"
+
+
+#End Region
 
     Public Ok_schedaSisma As Boolean
     Public Ok_schedaVento As Boolean
@@ -29,6 +33,7 @@ Module Dichiarazioni
 
     Public tipologieAncoraggio As Ancoraggi
 
+#Region "strutture"
     <Serializable()>
     Public Structure Ancoraggi
         Public tipoAncoraggio() As String
@@ -147,5 +152,6 @@ Module Dichiarazioni
     Public Structure stringhe_unità
         Dim a As Short
     End Structure
+#End Region
 
 End Module

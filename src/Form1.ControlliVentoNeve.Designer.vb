@@ -19,7 +19,7 @@ Partial Class Form1
     Friend WithEvents rdb_2 As System.Windows.Forms.RadioButton
     Friend WithEvents rdb_1 As System.Windows.Forms.RadioButton
     Friend WithEvents Label100 As System.Windows.Forms.Label
-    Friend WithEvents Lalbl_pressFin As System.Windows.Forms.Label
+    Friend WithEvents lbl_pressFin As System.Windows.Forms.Label
     Friend WithEvents Label102 As System.Windows.Forms.Label
     Friend WithEvents Label97 As System.Windows.Forms.Label
     Friend WithEvents lbl_pressCin As System.Windows.Forms.Label

@@ -79,7 +79,7 @@ Partial Class Form1
         Me.Label109 = New System.Windows.Forms.Label()
         Me.Label93 = New System.Windows.Forms.Label()
         Me.Label100 = New System.Windows.Forms.Label()
-        Me.Lalbl_pressFin = New System.Windows.Forms.Label()
+        Me.lbl_pressFin = New System.Windows.Forms.Label()
         Me.Label102 = New System.Windows.Forms.Label()
         Me.Label97 = New System.Windows.Forms.Label()
         Me.lbl_pressCin = New System.Windows.Forms.Label()
@@ -860,14 +860,14 @@ Partial Class Form1
         Me.Label100.TabIndex = 17
         Me.Label100.Text = "[mBar]"
         '
-        'Lalbl_pressFin
+        'lbl_pressFin
         '
-        Me.Lalbl_pressFin.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Lalbl_pressFin.FlatStyle = System.Windows.Forms.FlatStyle.Flat
-        Me.Lalbl_pressFin.Location = New System.Drawing.Point(1054, 620)
-        Me.Lalbl_pressFin.Name = "Lalbl_pressFin"
-        Me.Lalbl_pressFin.Size = New System.Drawing.Size(43, 20)
-        Me.Lalbl_pressFin.TabIndex = 16
+        Me.lbl_pressFin.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.lbl_pressFin.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.lbl_pressFin.Location = New System.Drawing.Point(1054, 620)
+        Me.lbl_pressFin.Name = "lbl_pressFin"
+        Me.lbl_pressFin.Size = New System.Drawing.Size(43, 20)
+        Me.lbl_pressFin.TabIndex = 16
         '
         'Label102
         '
@@ -1426,7 +1426,7 @@ Partial Class Form1
         Me.Panel3.Controls.Add(Me.Label79)
         Me.Panel3.Controls.Add(Me.txt_altitudine)
         Me.Panel3.Controls.Add(Me.Label65)
-        Me.Panel3.Controls.Add(Me.Lalbl_pressFin)
+        Me.Panel3.Controls.Add(Me.lbl_pressFin)
         Me.Panel3.Controls.Add(Me.Label66)
         Me.Panel3.Controls.Add(Me.Label112)
         Me.Panel3.Controls.Add(Me.lbl_descrizioneTipo)

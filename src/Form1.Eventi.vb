@@ -28,9 +28,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim assembly = System.Reflection.Assembly.GetEntryAssembly()
-        Dim name = assembly.GetName()
-        Dim v = name.Version
+        Dim v = System.Reflection.Assembly.GetEntryAssembly().GetName().Version
         Me.Text = SetSito.LS(26) & v.Major.ToString & "." & v.Minor.ToString
 
 
@@ -67,7 +65,7 @@ Partial Public Class Form1
             rdb_1, rdb_2, rdb_3, rdb_4, rdb_5, rdb_6, _
             lbl_velRif, _
             lbl_pressCin, _
-            Lalbl_pressFin, _
+            lbl_pressFin, _
             Txt_esposTop, _
             txt_coeffForma, _
             txt_coeffDinamico, _
@@ -107,16 +105,14 @@ Partial Public Class Form1
     End Sub
 
     Private Sub AU_test_UpdateAvailable(sender As Object, e As EventArgs) Handles AU_test.UpdateAvailable
-        Dim nuovaVers As String
-        nuovaVers = AU_test.Version
         Panel5.Visible = True
         lbl_aggiorna2.Visible = True
         lbl_aggiorna2.AutoSize = True
-        lbl_aggiorna2.Text = SetSito.LS(28) & nuovaVers & SetSito.LS(29)
+        lbl_aggiorna2.Text = SetSito.LS(28) & AU_test.Version & SetSito.LS(29)
         btn_aggiorna.Visible = True
     End Sub
 
-    Private Sub AU_test_UpToDate1(sender As Object, e As SuccessArgs) Handles AU_test.UpToDate
+    Private Sub AU_test_UpToDate(sender As Object, e As SuccessArgs) Handles AU_test.UpToDate
         If IsNothing(e.Version) Then
             lbl_aggiorna2.Visible = True
             lbl_aggiorna2.Width = 272
@@ -213,18 +209,18 @@ Partial Public Class Form1
 
                 If .FileName <> "" Then
                     nomeFile = .FileName
-                    nomeArchv = nomeFile.Substring(nomeFile.LastIndexOf(".") + 1, nomeFile.Length - nomeFile.LastIndexOf(".") - 1)
+                    estensFile = nomeFile.Substring(nomeFile.LastIndexOf(".") + 1, nomeFile.Length - nomeFile.LastIndexOf(".") - 1)
 
-                    estensFile = nomeFile.Substring(nomeFile.LastIndexOf("\") + 1, nomeFile.LastIndexOf(".") - nomeFile.LastIndexOf("\") - 1)
+                    nomeArchv = nomeFile.Substring(nomeFile.LastIndexOf("\") + 1, nomeFile.LastIndexOf(".") - nomeFile.LastIndexOf("\") - 1)
                 Else
                     Exit Sub
                 End If
             End With
         Else
             nomeFile = file
-            nomeArchv = nomeFile.Substring(nomeFile.LastIndexOf(".") + 1, nomeFile.Length - nomeFile.LastIndexOf(".") - 1)
+            estensFile = nomeFile.Substring(nomeFile.LastIndexOf(".") + 1, nomeFile.Length - nomeFile.LastIndexOf(".") - 1)
 
-            estensFile = nomeFile.Substring(nomeFile.LastIndexOf("\") + 1, nomeFile.LastIndexOf(".") - nomeFile.LastIndexOf("\") - 1)
+            nomeArchv = nomeFile.Substring(nomeFile.LastIndexOf("\") + 1, nomeFile.LastIndexOf(".") - nomeFile.LastIndexOf("\") - 1)
 
         End If
         FaseCaricoFile = True
@@ -382,7 +378,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub cbx_InsCoordinate_CheckedChanged(sender As Object, e As EventArgs) Handles chb_InsCoordinate.CheckedChanged
+    Private Sub chb_InsCoordinate_CheckedChanged(sender As Object, e As EventArgs) Handles chb_InsCoordinate.CheckedChanged
         If chb_InsCoordinate.Checked = True Then
 
             lbl_Latitudine.Visible = False

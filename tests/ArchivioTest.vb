@@ -30,7 +30,7 @@ Public Class ArchivioTest
                 Next
             Next
         Next
-        For Each c As Control In {f.lbl_VR, f.lbl_regione, f.lbl_p1, f.lbl_d1, f.lbl_velRif, f.lbl_pressCin, f.Lalbl_pressFin, f.lbl_rugosità,
+        For Each c As Control In {f.lbl_VR, f.lbl_regione, f.lbl_p1, f.lbl_d1, f.lbl_velRif, f.lbl_pressCin, f.lbl_pressFin, f.lbl_rugosità,
                                   f.lbl_qsk, f.lbl_mu, f.lbl_Qneve, f.lbl_esposizioneNeve, f.txt_q, f.txt_Hedi, f.txt_altitudine}
             testi.Add(c.Text)
         Next

@@ -14,9 +14,9 @@ Public Class VentoNeveTest
     Public Sub VentoDaRugositàCategoriaECoefficienti()
         Dim f As Form1 = Bergamo()
         Assert.IsNotEmpty(f.lbl_rugosità.Text)
-        Assert.AreEqual({"25.02", "391.20", "69.76"}, {f.lbl_velRif.Text, f.lbl_pressCin.Text, f.Lalbl_pressFin.Text})
+        Assert.AreEqual({"25.02", "391.20", "69.76"}, {f.lbl_velRif.Text, f.lbl_pressCin.Text, f.lbl_pressFin.Text})
         f.txt_coeffForma.Text = "0.8"
-        Assert.AreEqual("55.81", f.Lalbl_pressFin.Text)
+        Assert.AreEqual("55.81", f.lbl_pressFin.Text)
         f.rdb_PR10.Checked = True
         Assert.AreEqual("22.58", f.lbl_velRif.Text)
         With sisma.vento
@@ -30,7 +30,7 @@ Public Class VentoNeveTest
         f.cmb_classeRugosità.SelectedIndex = 0
         f.rdb_1.Checked = True
         Assert.AreEqual("22.58", f.lbl_velRif.Text)
-        Assert.AreEqual("", f.lbl_pressCin.Text & f.Lalbl_pressFin.Text)
+        Assert.AreEqual("", f.lbl_pressCin.Text & f.lbl_pressFin.Text)
     End Sub
 
     <Test>

@@ -34,7 +34,7 @@ Namespace PericolositàSisma
 
         Private cmb_tipoCostruzione, cmb_classe, cmb_comune, cmb_suolo, cmb_catTopo, cmb_classeRugosità, cmb_EsposNeve As ComboBox
         Private lbl_descrizioneTipo, lbl_descrizioneClasse, lbl_Latitudine, lbl_Longitudine, lbl_VN, lbl_CU, lbl_VR As Label
-        Private lbl_regione, lbl_provincia, lbl_altitudine, lbl_rugosità, lbl_velRif, lbl_pressCin, Lalbl_pressFin As Label
+        Private lbl_regione, lbl_provincia, lbl_altitudine, lbl_rugosità, lbl_velRif, lbl_pressCin, lbl_pressFin As Label
         Private lbl_esposizioneNeve, lbl_qsk, lbl_mu, lbl_Qneve, lbl_zonaNeve As Label
         Private lbl_p(3), lbl_d(3) As Label
         Private txt_q, Txt_esposTop, txt_coeffForma, txt_coeffDinamico, txt_angCop, txt_comune As TextBox
@@ -61,7 +61,7 @@ Namespace PericolositàSisma
             For i = 0 To 5
                 rdb(i) = controlli(29 + i)
             Next
-            lbl_velRif = controlli(35) : lbl_pressCin = controlli(36) : Lalbl_pressFin = controlli(37)
+            lbl_velRif = controlli(35) : lbl_pressCin = controlli(36) : lbl_pressFin = controlli(37)
             Txt_esposTop = controlli(38) : txt_coeffForma = controlli(39) : txt_coeffDinamico = controlli(40)
             cmb_EsposNeve = controlli(41) : lbl_esposizioneNeve = controlli(42) : txt_angCop = controlli(43)
             lbl_qsk = controlli(44) : lbl_mu = controlli(45) : lbl_Qneve = controlli(46)
@@ -430,7 +430,7 @@ Namespace PericolositàSisma
                 .cp = TxtToSng(txt_coeffForma.Text)
                 .cd = TxtToSng(txt_coeffDinamico.Text)
                 .Tr = If(rdb_PR10.Checked, 10, If(RDB_PR5.Checked, 5, 50))
-                lbl_velRif.Text = "" : lbl_pressCin.Text = "" : Lalbl_pressFin.Text = ""
+                lbl_velRif.Text = "" : lbl_pressCin.Text = "" : lbl_pressFin.Text = ""
                 If comuneScelto Then
                     .Vb = velocitàRiferimento(Comune.zonaVento, Comune.altitudine + spost, .Tr)
                     .Qr = 0.5 * 1.25 * .Vb ^ 2
@@ -440,7 +440,7 @@ Namespace PericolositàSisma
                     .pressione = If(cat = 0, 0, .Qr * coeffEsposizione(cat, .ct, Hedi) * .cp * .cd)
                     If cat > 0 Then
                         lbl_pressCin.Text = Format(.Qr, "0.00")
-                        Lalbl_pressFin.Text = Format(.pressione / 10, "0.00")
+                        lbl_pressFin.Text = Format(.pressione / 10, "0.00")
                     End If
                 End If
             End With
